@@ -66,4 +66,27 @@ Partial Class GARVEVEL_APP
     Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents RectangleShape3 As Microsoft.VisualBasic.PowerPacks.RectangleShape
     Friend WithEvents RectangleShape2 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape4 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape5 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape6 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape7 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape8 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape10 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents CheckBox_20SPS As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_40SPS As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox_Data As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Notes As ALTIMETER_VEGA9.WaterMarkTextBox
+    Friend WithEvents TextBox_FilterSpeed As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_FilterAcceleration As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label_t As System.Windows.Forms.Label
+    Friend WithEvents Label_altm As System.Windows.Forms.Label
+    Friend WithEvents Label_times As System.Windows.Forms.Label
 End Class

@@ -9,7 +9,8 @@ Partial Public Class GARVEVEL_APP
 
     Const VendorID1 As Integer = &H1781
     Const ProductID1 As Integer = &H7DC
-    Dim BufferOut() As Byte
+    Dim BufferOut(64) As Byte
+    Dim BufferIn(64) As Byte
 
     Dim sw As StreamWriter
     Dim usbinbuffer As String
@@ -18,8 +19,272 @@ Partial Public Class GARVEVEL_APP
 
     Dim dummy As String
 
+    Dim window, i, j, k As Integer
+    Dim Xmin, Xmax, Ymin, Ymax As Integer
+    Dim tempf, tempft, tempfp, time_stamp, acc_filter, vel_filter As Double
+    Dim zero_cross, active_flight As Integer
+    Dim altmax(1), altvmax(1), altgmax(1), vasc(1), vmaxasc(1), tasc(1), vdesc(1), vmaxdesc(1), tdesc(1), gmax(1), tgmax(1), gavg(1), burnout(1) As Double
+    Dim dt_signature As New DataTable
+    Dim dt_flight As New DataTable
+    Dim memorydump As String
+    Dim memory_dl_active As Integer
+    Dim forced As Integer
+    Dim path As String
+    Dim saveFileDialog1 As New SaveFileDialog
+    Dim english_tips As New Dictionary(Of Control, String)
+
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
 
+
+    Private Sub GARVEVEL_APP_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        ' The log of every command byte sent, in the program folder.
+        sw = New StreamWriter(New FileStream(System.IO.Path.Combine(Application.StartupPath, "LOG.txt"), FileMode.Append, FileAccess.Write, FileShare.ReadWrite))
+        sw.AutoFlush = True
+        ' The 7 fields of a data-file line, then the 6 columns that PLOT fills.
+        For n As Integer = 0 To 12
+            dt_signature.Columns.Add()
+            dt_flight.Columns.Add()
+        Next
+        ' The designer's texts, for RESET ALL, and its English tips, for EN.
+        For Each c As Control In Controls
+            c.Tag = c.Text
+            english_tips(c) = ToolTip1.GetToolTip(c)
+        Next
+        ClearStatus()
+        HIDDLLInterface.ConnectToHID(Me, AddressOf HID_Event)
+    End Sub
+
+    Private Sub GARVEVEL_APP_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
+        DisclaimerForm.ShowDialog(Me)
+    End Sub
+
+    Public Sub ClearStatus()
+        Label_Status1.Text = ""
+        ProgressBar_Main.Visible = False
+    End Sub
+
+    ' The menu items run their job when they become checked; each job checks RadioButton_Main again.
+    Private Sub RadioButton_Menu_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton_Settings.CheckedChanged, RadioButton_DownloadMemory.CheckedChanged, RadioButton_FormatMemory.CheckedChanged, RadioButton_OpenFile.CheckedChanged
+        If Not CType(sender, RadioButton).Checked Then
+            Exit Sub
+        ElseIf sender Is RadioButton_Settings Then
+            ReadSettings()
+        ElseIf sender Is RadioButton_DownloadMemory Then
+            DownloadMemory()
+        ElseIf sender Is RadioButton_FormatMemory Then
+            FormatMemory()
+        Else
+            OpenFile()
+        End If
+    End Sub
+
+    '------- USB link ------------------------------
+
+    Private Sub HID_Event(ByVal message As Integer)
+        If message = HIDDLLInterface.NOTIFY_READ Then
+            ' The answer's text ends at the first zero byte of the report.
+            HIDDLLInterface.hidRead(VendorID1, ProductID1, BufferIn(0))
+            usbinbuffer = System.Text.Encoding.ASCII.GetString(BufferIn, 1, 64).Split(Chr(0))(0)
+            DataReceived = True
+        ElseIf message = HIDDLLInterface.NOTIFY_PLUGGED Then
+            Button_USB.BackColor = Color.Green
+            Button_USB.Text = "USB IS CONNECTED"
+        Else
+            Button_USB.BackColor = Color.Brown
+            Button_USB.Text = "USB IS NOT CONNECTED"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Pumps messages until the receiving code sets DataReceived, or for 1 s, after which usbinbuffer
+    ''' is empty. DataReceived is cleared for the next answer.
+    ''' </summary>
+    Sub WaitForData()
+        Dim start As Date = Now
+        While Not DataReceived And (Now - start).TotalMilliseconds < 1000
+            Application.DoEvents()
+        End While
+        If Not DataReceived Then usbinbuffer = ""
+        DataReceived = False
+    End Sub
+
+    Sub SendCommand(ByVal command As Byte)
+        BufferOut(0) = 0
+        BufferOut(1) = command
+        DataReceived = False
+        sw.WriteLine("S:" & BufferOut(1).ToString & vbCrLf)
+        HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
+    End Sub
+
+    ''' <summary>Says in the status label which link is down, if one is.</summary>
+    Function LinkDown() As Boolean
+        If Button_USB.BackColor = Color.Brown Then
+            Label_Status1.Text = "USB IS NOT CONNECTED"
+        ElseIf Button_VEGA9.BackColor = Color.Brown Then
+            Label_Status1.Text = "MAV IS NOT CONNECTED"
+        Else
+            Return False
+        End If
+        Return True
+    End Function
+
+    ' CONNECT asks the MAV for its device ID (command 1); DISCONNECT sets all back to not connected.
+    Private Sub Button_Disconnect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Disconnect.Click
+        ClearStatus()
+        If Button_Disconnect.Text = "DISCONNECT" Then
+            Button_VEGA9.BackColor = Color.Brown
+            Button_VEGA9.Text = "MAV IS NOT CONNECTED"
+            TextBox_DeviceID.Text = ""
+            Button_Disconnect.Text = "CONNECT"
+        ElseIf Button_USB.BackColor = Color.Brown Then
+            Label_Status1.Text = "USB IS NOT CONNECTED"
+        Else
+            SendCommand(1)
+            WaitForData()
+            If usbinbuffer = "" Then
+                Vega8Disconnected()
+            Else
+                Button_VEGA9.BackColor = Color.Green
+                Button_VEGA9.Text = "MAV IS CONNECTED"
+                TextBox_DeviceID.Text = usbinbuffer.TrimStart("'"c)
+                Button_Disconnect.Text = "DISCONNECT"
+            End If
+        End If
+    End Sub
+
+    '------- Settings ------------------------------
+
+    ''' <summary>
+    ''' Reads the first 9 settings lines of the memory dump: 1 device ID, 2 set-up time, 3 test mode,
+    ''' 9 sample rate.
+    ''' </summary>
+    Public Sub ReadSettings()
+        Dim settings(8) As String
+        ClearStatus()
+        Button_ReadStop.Enabled = True
+        If Not LinkDown() Then
+            SendCommand(12)
+            TimerSleep(5)
+            For n As Integer = 0 To 8
+                SendCommand(255)
+                WaitForData()
+                settings(n) = usbinbuffer
+            Next
+            SendCommand(254)
+            WaitForData()
+            If settings(8) = "" Then
+                Vega8Disconnected()
+            Else
+                TextBox_DeviceID.Text = settings(0).TrimStart("'"c)
+                TextBox_SetupTime.Text = settings(1).TrimStart("'"c)
+                CheckBox_TestMode.Checked = settings(2) = "'1"
+                CheckBox_40SPS.Checked = settings(8) = "'40"
+                CheckBox_20SPS.Checked = Not CheckBox_40SPS.Checked
+                Label_Status1.Text = "SETTINGS READ"
+            End If
+        End If
+        RadioButton_Main.Checked = True
+    End Sub
+
+    Private Sub Button_ReadStop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_ReadStop.Click
+        If memory_dl_active = 1 Then
+            memory_dl_active = 2
+        Else
+            ReadSettings()
+        End If
+    End Sub
+
+    ' The two sample rates are one choice.
+    Private Sub CheckBox_20SPS_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox_20SPS.CheckedChanged
+        CheckBox_40SPS.Checked = Not CheckBox_20SPS.Checked
+    End Sub
+
+    Private Sub CheckBox_40SPS_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox_40SPS.CheckedChanged
+        CheckBox_20SPS.Checked = Not CheckBox_40SPS.Checked
+    End Sub
+
+    ' Sends set-up time, test mode and sample rate in bytes 2 to 4 of command 5, which starts the MAV.
+    Private Sub Button_Apply_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Apply.Click
+        Dim setup_time As Integer
+        ClearStatus()
+        If Not Integer.TryParse(TextBox_SetupTime.Text, setup_time) OrElse setup_time < 0 OrElse setup_time > 100 Then
+            Dim toolTip = New ToolTip()
+            toolTip.IsBalloon = True
+            toolTip.UseFading = True
+            toolTip.ToolTipIcon = ToolTipIcon.[Error]
+            toolTip.ToolTipTitle = "WRONG VALUE"
+            toolTip.Show("Set-up time is a whole number from 0 to 100", TextBox_SetupTime, New Point(0, -80), 2500)
+        ElseIf Not LinkDown() Then
+            BufferOut(2) = setup_time
+            BufferOut(3) = If(CheckBox_TestMode.Checked, 1, 0)
+            BufferOut(4) = If(CheckBox_40SPS.Checked, 40, 20)
+            SendCommand(5)
+            WaitForData()
+            If usbinbuffer <> "6" Then
+                Vega8Disconnected()
+            Else
+                Label_Status1.Text = "SETTINGS APPLIED, MAV STARTED"
+            End If
+        End If
+        RadioButton_Main.Checked = True
+    End Sub
+
+    '------- Screenshot, reset, tip language ------------------------------
+
+    Private Sub Button_Screenshot_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Screenshot.Click
+        Dim folder As String = System.IO.Path.Combine(Application.StartupPath, "SCREENSHOTS")
+        Dim file_name As String
+        Dim n As Integer = 0
+        Directory.CreateDirectory(folder)
+        Do
+            n = n + 1
+            file_name = System.IO.Path.Combine(folder, "SCREENSHOT_" & n & ".jpg")
+        Loop While File.Exists(file_name)
+        Using picture As New Bitmap(Width, Height)
+            DrawToBitmap(picture, New Rectangle(0, 0, Width, Height))
+            Dim parameters As New EncoderParameters(1)
+            parameters.Param(0) = New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, 90L)
+            picture.Save(file_name, GetEncoderInfo(ImageFormat.Jpeg), parameters)
+        End Using
+        Label_Status1.Text = "SAVED " & file_name
+    End Sub
+
+    Private Sub Button_ResetAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_ResetAll.Click
+        dt_signature.Rows.Clear()
+        dt_flight.Rows.Clear()
+        For Each c As Control In Controls
+            If (TypeOf c Is TextBox Or TypeOf c Is Label) And c IsNot TextBox_DeviceID Then c.Text = c.Tag
+        Next
+        For Each chart As Chart In {Chart_ALT, Chart_SIG, Chart_PRE, Chart_VEL, Chart_ACC, Chart_TMP}
+            For Each line As Series In chart.Series
+                line.Points.Clear()
+            Next
+        Next
+        ClearStatus()
+    End Sub
+
+    Private Sub Button_EN_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_EN.Click
+        For Each c As Control In english_tips.Keys
+            ToolTip1.SetToolTip(c, english_tips(c))
+        Next
+    End Sub
+
+    ' A tip file holds one tip a line: the control's name, "=", the tip with "\n" for each line break.
+    Private Sub Button_Language_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_BG.Click, Button_INT.Click
+        Dim file_name As String = System.IO.Path.Combine(Application.StartupPath, If(sender Is Button_BG, "TIPS_BG.txt", "TIPS_IN.txt"))
+        If Not File.Exists(file_name) Then
+            Label_Status1.Text = "NO LANGUAGE FILE " & System.IO.Path.GetFileName(file_name)
+            Exit Sub
+        End If
+        For Each line As String In File.ReadAllLines(file_name)
+            Dim parts() As String = line.Split(New Char() {"="c}, 2)
+            If parts.Length = 2 AndAlso Controls.ContainsKey(parts(0)) Then
+                ToolTip1.SetToolTip(Controls(parts(0)), parts(1).Replace("\n", vbCrLf))
+            End If
+        Next
+    End Sub
+
+    '------- Format memory ------------------------------
 
     Public Sub FormatMemory()
 
@@ -161,7 +426,7 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     'internal timer
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Timer2.Stop()
     End Sub
 

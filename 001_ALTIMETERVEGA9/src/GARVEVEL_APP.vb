@@ -233,8 +233,8 @@ Partial Public Class GARVEVEL_APP
                     tempf += dt_signature.Rows(k).Item(7)
                     tempft += dt_signature.Rows(k).Item(5)
                 Next
-                tempf = tempf / (dt_signature.Rows.Count - k + 1)
-                tempft = tempft / (dt_signature.Rows.Count - k + 1)
+                tempf = tempf / (dt_signature.Rows.Count - i)
+                tempft = tempft / (dt_signature.Rows.Count - i)
             End If
             If dt_signature.Rows.Count > window And i + window <= dt_signature.Rows.Count - 1 Then
                 tempf = 0
@@ -293,9 +293,9 @@ Partial Public Class GARVEVEL_APP
                         tempft += dt_flight.Rows(k).Item(5)
                         tempfp += dt_flight.Rows(k).Item(4)
                     Next
-                    tempf = tempf / (dt_flight.Rows.Count - k + 1)
-                    tempft = tempft / (dt_flight.Rows.Count - k + 1)
-                    tempfp = tempfp / (dt_flight.Rows.Count - k + 1)
+                    tempf = tempf / (dt_flight.Rows.Count - i)
+                    tempft = tempft / (dt_flight.Rows.Count - i)
+                    tempfp = tempfp / (dt_flight.Rows.Count - i)
                 End If
                 If dt_flight.Rows.Count > window And i + window <= dt_flight.Rows.Count - 1 Then
                     tempf = 0
@@ -347,7 +347,7 @@ Partial Public Class GARVEVEL_APP
                         tempft = dt_flight.Rows(k).Item(8) - dt_flight.Rows(k - 1).Item(8)
                         tempf = tempf + tempft
                     Next
-                    tempf = tempf / (dt_flight.Rows.Count - k + 1)
+                    tempf = tempf / (dt_flight.Rows.Count - i)
                 End If
                 If dt_flight.Rows.Count > window And i + window <= dt_flight.Rows.Count - 1 Then
                     tempf = 0
@@ -389,7 +389,7 @@ Partial Public Class GARVEVEL_APP
                         tempft = dt_flight.Rows(k).Item(11) - dt_flight.Rows(k - 1).Item(11)
                         tempf = tempf + tempft
                     Next
-                    tempf = tempf / (dt_flight.Rows.Count - k + 1)
+                    tempf = tempf / (dt_flight.Rows.Count - i)
                 End If
                 If dt_flight.Rows.Count > window And i + window <= dt_flight.Rows.Count - 1 Then
                     tempf = 0
@@ -753,5 +753,36 @@ Partial Public Class GARVEVEL_APP
         ProgressBar_Main.Visible = False
     End Sub
 
+
+    ' OPEN FILE: a data file as DownloadMemory writes it.
+    Public Sub OpenFile()
+        Dim openFileDialog1 As New OpenFileDialog
+        openFileDialog1.InitialDirectory = Directory.GetCurrentDirectory() & "\DATA FILES"
+        openFileDialog1.Filter = "TXT Files (*.txt*)|*.txt"
+        If openFileDialog1.ShowDialog() = DialogResult.OK Then
+            OpenDataFile(openFileDialog1.FileName)
+        End If
+        RadioButton_Main.Checked = True
+    End Sub
+
+    ''' <summary>
+    ''' Shows the file in TextBox_Data and puts each "n;time;line" data line into columns 0 to 6 of
+    ''' dt_signature, or of dt_flight after "'===FLIGHT RECORD===". Lines that begin with an
+    ''' apostrophe are comments, settings or markers.
+    ''' </summary>
+    Public Sub OpenDataFile(ByVal file_name As String)
+        Dim table As DataTable = dt_signature
+        dt_signature.Rows.Clear()
+        dt_flight.Rows.Clear()
+        TextBox_Data.Lines = File.ReadAllLines(file_name)
+        For Each line As String In TextBox_Data.Lines
+            If line.StartsWith("'===FLIGHT RECORD===") Then
+                table = dt_flight
+            ElseIf line <> "" And Not line.StartsWith("'") Then
+                table.Rows.Add(line.Split(";"c))
+            End If
+        Next
+        Label_Status1.Text = "LOADED " & dt_signature.Rows.Count & " SIGNATURE AND " & dt_flight.Rows.Count & " FLIGHT LINES"
+    End Sub
 
 End Class
