@@ -42,6 +42,7 @@ Partial Class DisclaimerForm
         '
         'Button1
         '
+        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
         Me.Button1.Location = New System.Drawing.Point(92, 323)
         Me.Button1.Name = "Button1"

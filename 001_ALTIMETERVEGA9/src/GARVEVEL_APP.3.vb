@@ -55,7 +55,9 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     Private Sub GARVEVEL_APP_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
-        DisclaimerForm.ShowDialog(Me)
+        ' I DISAGREE closes this window itself; the check also closes it where a host keeps a window
+        ' disabled under a modal dialog from closing.
+        If DisclaimerForm.ShowDialog(Me) <> DialogResult.OK Then Close()
     End Sub
 
     Public Sub ClearStatus()
