@@ -9,7 +9,6 @@ Public Class StartTests
                    Assert.False(Global.ALTIMETER_VEGA9.My.MyProject.Forms.DisclaimerForm.Visible)
                    Assert.True(main.Visible)
                    Assert.Equal("", main.Label_Status1.Text)
-                   main.Close()
                End Sub)
     End Sub
 

@@ -38,7 +38,7 @@ Partial Public Class GARVEVEL_APP
 
     Private Sub GARVEVEL_APP_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' The log of every command byte sent, in the program folder.
-        sw = New StreamWriter(New FileStream(System.IO.Path.Combine(Application.StartupPath, "LOG.txt"), FileMode.Append, FileAccess.Write, FileShare.ReadWrite))
+        sw = New StreamWriter(New FileStream(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LOG.txt"), FileMode.Append, FileAccess.Write, FileShare.ReadWrite))
         sw.AutoFlush = True
         ' The 7 fields of a data-file line, then the 6 columns that PLOT fills.
         For n As Integer = 0 To 12
@@ -234,7 +234,7 @@ Partial Public Class GARVEVEL_APP
     '------- Screenshot, reset, tip language ------------------------------
 
     Private Sub Button_Screenshot_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Screenshot.Click
-        Dim folder As String = System.IO.Path.Combine(Application.StartupPath, "SCREENSHOTS")
+        Dim folder As String = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SCREENSHOTS")
         Dim file_name As String
         Dim n As Integer = 0
         Directory.CreateDirectory(folder)
@@ -273,7 +273,7 @@ Partial Public Class GARVEVEL_APP
 
     ' A tip file holds one tip a line: the control's name, "=", the tip with "\n" for each line break.
     Private Sub Button_Language_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_BG.Click, Button_INT.Click
-        Dim file_name As String = System.IO.Path.Combine(Application.StartupPath, If(sender Is Button_BG, "TIPS_BG.txt", "TIPS_IN.txt"))
+        Dim file_name As String = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, If(sender Is Button_BG, "TIPS_BG.txt", "TIPS_IN.txt"))
         If Not File.Exists(file_name) Then
             Label_Status1.Text = "NO LANGUAGE FILE " & System.IO.Path.GetFileName(file_name)
             Exit Sub
