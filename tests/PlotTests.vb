@@ -7,7 +7,7 @@ Public Class PlotTests
                    Dim main As GARVEVEL_APP = UI.StartMain()
                    UI.Answer("Open|" & data_file)
                    main.RadioButton_OpenFile.Checked = True
-                   Assert.Equal(File.ReadAllLines(data_file), main.TextBox_Data.Lines)
+                   Assert.Equal(File.ReadAllLines(data_file).Select(Function(line) line.Replace(vbNullChar, "")), main.TextBox_Data.Lines)
                    Assert.Equal("LOADED 3 SIGNATURE AND 41 FLIGHT LINES", main.Label_Status1.Text)
                    main.Button_PLOT.PerformClick()
                    ' Filter1 is 4: row 18 averages 180, 190, 200 and 190.

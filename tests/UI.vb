@@ -98,7 +98,7 @@ Module UI
 
     ''' <summary>Writes a data file as DownloadMemory does, from altitudes in metres.</summary>
     Function WriteDataFile(ByVal signature As IEnumerable(Of Double), ByVal flight As IEnumerable(Of Double)) As String
-        Dim lines As New List(Of String) From {"'ADDITIONAL NOTES TO DATA FILE", "'|MEMORY DATA STARTS HERE|", "'20"}
+        Dim lines As New List(Of String) From {"'DOWNLOAD DATE" & vbNullChar, "'|MEMORY DATA STARTS HERE|" & vbNullChar, "'20"}
         lines.AddRange(signature.Select(Function(altitude, n) DataLine(n, n * 0.25, altitude)))
         lines.Add("'===FLIGHT RECORD===")
         lines.AddRange(flight.Select(Function(altitude, n) DataLine(n, n * 0.05, altitude)))

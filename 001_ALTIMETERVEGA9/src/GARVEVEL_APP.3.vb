@@ -243,7 +243,9 @@ Partial Public Class GARVEVEL_APP
             file_name = System.IO.Path.Combine(folder, "SCREENSHOT_" & n & ".jpg")
         Loop While File.Exists(file_name)
         Using picture As New Bitmap(Width, Height)
-            DrawToBitmap(picture, New Rectangle(0, 0, Width, Height))
+            Using g As Graphics = Graphics.FromImage(picture)
+                g.CopyFromScreen(Location, Point.Empty, Size)
+            End Using
             Dim parameters As New EncoderParameters(1)
             parameters.Param(0) = New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, 90L)
             picture.Save(file_name, GetEncoderInfo(ImageFormat.Jpeg), parameters)

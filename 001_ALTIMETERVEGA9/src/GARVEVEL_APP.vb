@@ -772,10 +772,12 @@ Partial Public Class GARVEVEL_APP
     ''' </summary>
     Public Sub OpenDataFile(ByVal file_name As String)
         Dim table As DataTable = dt_signature
+        Dim lines() As String = File.ReadAllLines(file_name)
         dt_signature.Rows.Clear()
         dt_flight.Rows.Clear()
-        TextBox_Data.Lines = File.ReadAllLines(file_name)
-        For Each line As String In TextBox_Data.Lines
+        ' The header's zero characters would end the text that the box shows.
+        TextBox_Data.Text = String.Join(vbCrLf, lines).Replace(vbNullChar, "")
+        For Each line As String In lines
             If line.StartsWith("'===FLIGHT RECORD===") Then
                 table = dt_flight
             ElseIf line <> "" And Not line.StartsWith("'") Then
