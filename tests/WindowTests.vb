@@ -6,6 +6,8 @@ Public Class WindowTests
                    Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SCREENSHOTS")
                    Dim main As GARVEVEL_APP = UI.StartMain()
                    Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder).Length, 0)
+                   ' Each test's window opens further down the screen; the screenshot needs it all on it.
+                   main.Location = Point.Empty
                    main.Button_Screenshot.PerformClick()
                    main.Button_Screenshot.PerformClick()
                    Dim newest As String = Directory.GetFiles(folder).OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
