@@ -55,8 +55,8 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     Private Sub GARVEVEL_APP_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
-        ' I DISAGREE closes this window itself; the check also closes it where a host keeps a window
-        ' disabled under a modal dialog from closing.
+        ' Only I AGREE answers OK. I DISAGREE also closes this window itself, which Mono ignores while
+        ' the dialog keeps the window disabled.
         If DisclaimerForm.ShowDialog(Me) <> DialogResult.OK Then Close()
     End Sub
 
