@@ -181,7 +181,6 @@ Partial Public Class GARVEVEL_APP
                 TextBox_SetupTime.Text = settings(1).TrimStart("'"c)
                 CheckBox_TestMode.Checked = settings(2) = "'1"
                 CheckBox_40SPS.Checked = settings(8) = "'40"
-                CheckBox_20SPS.Checked = Not CheckBox_40SPS.Checked
                 Label_Status1.Text = "SETTINGS READ"
             End If
         End If
