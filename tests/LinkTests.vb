@@ -59,6 +59,25 @@ Public Class LinkTests
                    Assert.Equal(36, File.ReadAllLines(memory).Length)
                    Assert.Contains("'SETTING36", saved)
                    Assert.All(saved, Sub(line) Assert.StartsWith("'", line))
+                   ' The dump ends in the pre-flight part, so the flight part is not asked for.
+                   Assert.DoesNotContain("'===FLIGHT RECORD===", saved)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASampleRateLinePaddedWithSpacesStillMeans40()
+        UI.Run(Sub()
+                   UI.WriteMemory("'40 ", 2)
+                   Dim data_file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+                   Dim main As GARVEVEL_APP = UI.StartMain()
+                   main.Button_Disconnect.PerformClick()
+                   main.RadioButton_Settings.Checked = True
+                   Assert.True(main.CheckBox_40SPS.Checked)
+                   UI.Answer("Save|" & data_file, "OK")
+                   main.RadioButton_DownloadMemory.Checked = True
+                   UI.WaitAnswered()
+                   Dim saved() As String = File.ReadAllLines(data_file)
+                   Assert.StartsWith("1;0.025;", saved(Array.IndexOf(saved, "'===FLIGHT RECORD===") + 2))
                End Sub)
     End Sub
 

@@ -38,6 +38,10 @@ Public Class PlotTests
                    main.Button_PLOT.PerformClick()
                    Assert.Equal({8, 10, 12, 14, 16}, UI.YValues(main.Chart_SIG, "SIG"))
                    Assert.Equal({18.92, 18.9, 18.88, 18.86, 18.84}, UI.YValues(main.Chart_SIG, "SIGT"))
+                   ' Filter1 of 0 averages each row with itself only.
+                   main.TextBox_FilterFactor.Text = "0"
+                   main.Button_PLOT.PerformClick()
+                   Assert.Equal({0, 4, 8, 12, 16}, UI.YValues(main.Chart_SIG, "SIG"))
                End Sub)
     End Sub
 

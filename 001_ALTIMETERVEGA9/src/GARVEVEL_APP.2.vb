@@ -125,8 +125,8 @@ Partial Public Class GARVEVEL_APP
         sw.WriteLine("S:" & BufferOut(1).ToString & vbCrLf)
         HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
         TimerSleep(5)
-        ' forced stays 0 unless a loop meets the end-of-record marker. It decides whether the stop
-        ' byte is sent after the loops.
+        ' forced stays 0 unless a loop meets the end-of-record marker. It decides whether the later
+        ' parts run and whether the stop byte is sent after the loops.
         forced = 0
         memory_dl_active = 1
         progress_n = 0
@@ -146,7 +146,7 @@ Partial Public Class GARVEVEL_APP
             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
             WaitForData()
             ' At end of record the marker is kept in the dump and the stop button is disabled.
-            ' forced = 1 then skips the separate stop command.
+            ' forced = 1 then skips the later parts and the separate stop command.
             If usbinbuffer.Trim.Replace(Chr(0), "") = end_of_record.Trim.Replace(Chr(0), "") Then
                 memorydump = memorydump & usbinbuffer & vbCrLf
                 memory_dl_active = 0
@@ -156,10 +156,10 @@ Partial Public Class GARVEVEL_APP
                 Exit For
             End If
             memorydump = memorydump & usbinbuffer & vbCrLf
-            ' The ninth settings line sets the flight time step. Exactly "'40" gives skipline 40.
-            ' Anything else gives 20, and so does leaving the loop before j = 8.
+            ' The ninth settings line sets the flight time step. "'40", padding aside, gives skipline
+            ' 40. Anything else gives 20, and so does leaving the loop before j = 8.
             If j = 8 Then
-                If usbinbuffer = "'40" Then
+                If usbinbuffer.Trim.Replace(Chr(0), "") = "'40" Then
                     skipline = 40
                 Else
                     skipline = 20
@@ -176,79 +176,83 @@ Partial Public Class GARVEVEL_APP
         'FIRST DATA PART
         record_n = 0
         progress_db = 0
-        For j = 0 To 255
-            BufferOut(0) = 0
-            If memory_dl_active = 2 Then
-                BufferOut(1) = 254
-            Else
-                BufferOut(1) = 255
-            End If
-            sw.WriteLine("S:" & BufferOut(1).ToString & vbCrLf)
-            HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            WaitForData()
-            If usbinbuffer.Trim.Replace(Chr(0), "") = end_of_record.Trim.Replace(Chr(0), "") Then
-                memorydump = memorydump & usbinbuffer & vbCrLf
-                memory_dl_active = 0
-                Button_ReadStop.Enabled = False
-                TimerSleep(5)
-                forced = 1
-                Exit For
-            End If
-            ' F3 formats with the current culture, so the decimal separator may be a comma, which
-            ' clashes less with ";" than a dot would in some readers.
-            memorydump = memorydump & record_n.ToString & ";" & progress_db.ToString("F3") & ";" & usbinbuffer & vbCrLf
-            If progress_n Mod 100 = 0 Then
-                Label_Status1.Text = download_text.Trim.Replace(Chr(0), "") & progress_n.ToString & total_text.Trim.Replace(Chr(0), "")
-                ProgressBarIncrease1()
-            End If
-            record_n = record_n + 1
-            ' Pre-flight lines are 0.25 apart, so record 4 is written as 4;1.000.
-            progress_db = progress_db + 0.25
-            progress_n = progress_n + 1
-        Next
+        If forced = 0 Then
+            For j = 0 To 255
+                BufferOut(0) = 0
+                If memory_dl_active = 2 Then
+                    BufferOut(1) = 254
+                Else
+                    BufferOut(1) = 255
+                End If
+                sw.WriteLine("S:" & BufferOut(1).ToString & vbCrLf)
+                HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
+                WaitForData()
+                If usbinbuffer.Trim.Replace(Chr(0), "") = end_of_record.Trim.Replace(Chr(0), "") Then
+                    memorydump = memorydump & usbinbuffer & vbCrLf
+                    memory_dl_active = 0
+                    Button_ReadStop.Enabled = False
+                    TimerSleep(5)
+                    forced = 1
+                    Exit For
+                End If
+                ' F3 formats with the current culture, so the decimal separator may be a comma, which
+                ' clashes less with ";" than a dot would in some readers.
+                memorydump = memorydump & record_n.ToString & ";" & progress_db.ToString("F3") & ";" & usbinbuffer & vbCrLf
+                If progress_n Mod 100 = 0 Then
+                    Label_Status1.Text = download_text.Trim.Replace(Chr(0), "") & progress_n.ToString & total_text.Trim.Replace(Chr(0), "")
+                    ProgressBarIncrease1()
+                End If
+                record_n = record_n + 1
+                ' Pre-flight lines are 0.25 apart, so record 4 is written as 4;1.000.
+                progress_db = progress_db + 0.25
+                progress_n = progress_n + 1
+            Next
+        End If
 
-        memorydump = memorydump & flight_record.Trim.Replace(Chr(0), "") & vbCrLf
-        ' The stop button is enabled only for the flight-record part.
-        Button_ReadStop.Enabled = True
-        Button_ReadStop.Select()
+        If forced = 0 Then
+            memorydump = memorydump & flight_record.Trim.Replace(Chr(0), "") & vbCrLf
+            ' The stop button is enabled only for the flight-record part.
+            Button_ReadStop.Enabled = True
+            Button_ReadStop.Select()
 
-        'FLIGHT RECORD PART
-        record_n = 0
-        ' Time restarts at 0 for the flight record.
-        progress_db = 0
-        For j = 0 To 16095
-            BufferOut(0) = 0
-            If memory_dl_active = 2 Then
-                BufferOut(1) = 254
-            Else
-                BufferOut(1) = 255
-            End If
-            sw.WriteLine("S:" & BufferOut(1).ToString & vbCrLf)
-            HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-            WaitForData()
-            If usbinbuffer.Trim.Replace(Chr(0), "") = end_of_record.Trim.Replace(Chr(0), "") Then
-                memorydump = memorydump & usbinbuffer & vbCrLf
-                memory_dl_active = 0
-                Button_ReadStop.Enabled = False
-                TimerSleep(5)
-                forced = 1
-                Exit For
-            End If
-            memorydump = memorydump & record_n.ToString & ";" & progress_db.ToString("F3") & ";" & usbinbuffer & vbCrLf
-            If progress_n Mod 100 = 0 Then
-                Label_Status1.Text = download_text.Trim.Replace(Chr(0), "") & progress_n.ToString & total_text.Trim.Replace(Chr(0), "")
-                ProgressBarIncrease1()
-            End If
-            record_n = record_n + 1
-            ' skipline 40 gives 0.025 per line and anything else 0.05. Record 200 is therefore
-            ' stamped 5.000 or 10.000.
-            If skipline = 40 Then
-                progress_db = progress_db + 0.025
-            Else
-                progress_db = progress_db + 0.05
-            End If
-            progress_n = progress_n + 1
-        Next
+            'FLIGHT RECORD PART
+            record_n = 0
+            ' Time restarts at 0 for the flight record.
+            progress_db = 0
+            For j = 0 To 16095
+                BufferOut(0) = 0
+                If memory_dl_active = 2 Then
+                    BufferOut(1) = 254
+                Else
+                    BufferOut(1) = 255
+                End If
+                sw.WriteLine("S:" & BufferOut(1).ToString & vbCrLf)
+                HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
+                WaitForData()
+                If usbinbuffer.Trim.Replace(Chr(0), "") = end_of_record.Trim.Replace(Chr(0), "") Then
+                    memorydump = memorydump & usbinbuffer & vbCrLf
+                    memory_dl_active = 0
+                    Button_ReadStop.Enabled = False
+                    TimerSleep(5)
+                    forced = 1
+                    Exit For
+                End If
+                memorydump = memorydump & record_n.ToString & ";" & progress_db.ToString("F3") & ";" & usbinbuffer & vbCrLf
+                If progress_n Mod 100 = 0 Then
+                    Label_Status1.Text = download_text.Trim.Replace(Chr(0), "") & progress_n.ToString & total_text.Trim.Replace(Chr(0), "")
+                    ProgressBarIncrease1()
+                End If
+                record_n = record_n + 1
+                ' skipline 40 gives 0.025 per line and anything else 0.05. Record 200 is therefore
+                ' stamped 5.000 or 10.000.
+                If skipline = 40 Then
+                    progress_db = progress_db + 0.025
+                Else
+                    progress_db = progress_db + 0.05
+                End If
+                progress_n = progress_n + 1
+            Next
+        End If
 
         'STOP DOWNLOAD IF NOT STOPPED YET
         If forced = 0 Then

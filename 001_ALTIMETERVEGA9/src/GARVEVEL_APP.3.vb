@@ -180,7 +180,7 @@ Partial Public Class GARVEVEL_APP
                 TextBox_DeviceID.Text = settings(0).TrimStart("'"c)
                 TextBox_SetupTime.Text = settings(1).TrimStart("'"c)
                 CheckBox_TestMode.Checked = settings(2) = "'1"
-                CheckBox_40SPS.Checked = settings(8) = "'40"
+                CheckBox_40SPS.Checked = settings(8).Trim = "'40"
                 Label_Status1.Text = "SETTINGS READ"
             End If
         End If

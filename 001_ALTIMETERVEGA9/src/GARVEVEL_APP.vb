@@ -5,9 +5,9 @@ Partial Public Class GARVEVEL_APP
 
     Private Sub Button_PLOT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_PLOT.Click
         Try
-            ' The sign is dropped, and non-integer text falls back to 1, which averages each row
-            ' with itself only.
-            window = Math.Abs(Integer.Parse(TextBox_FilterFactor.Text))
+            ' The sign is dropped, 0 counts as 1, and non-integer text falls back to 1, which
+            ' averages each row with itself only.
+            window = Math.Max(1, Math.Abs(Integer.Parse(TextBox_FilterFactor.Text)))
         Catch ex As Exception
             window = 1
             TextBox_FilterFactor.Text = 1
