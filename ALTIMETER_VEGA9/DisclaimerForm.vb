@@ -10,8 +10,8 @@ Public Class DisclaimerForm
         Me.Close()
     End Sub
     Private Sub Form_MSG_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
-        Dim abc As String
-        abc = StrDup(79, "*") & vbCrLf &
+        Dim noticeText As String
+        noticeText = StrDup(79, "*") & vbCrLf &
             StrDup(79, "*") & vbCrLf &
             "**" & Space(75) & "**" & vbCrLf &
             "**    GARVEVEL APP - MAV (MICRO ALTIMETER VEGA)" & Space(29) & "**" & vbCrLf &
@@ -46,6 +46,6 @@ Public Class DisclaimerForm
             "**" & Space(75) & "**" & vbCrLf &
             StrDup(79, "*") & vbCrLf &
             StrDup(79, "*") & vbNullChar
-        NoticeLabel.Text = abc
+        NoticeLabel.Text = noticeText
     End Sub
 End Class

@@ -1,4 +1,4 @@
-Public Class oijdjg
+Public Class AgreementForm
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' Agreeing only dismisses this dialog.
@@ -55,9 +55,9 @@ Public Class oijdjg
             starLine & vbCrLf & _
             starLine & vbNullChar
 
-        ' This replaces the designer's resource text for ghf on every Shown, so edits to that
-        ' resource never appear.
-        ghf.Text = agreementText
+        ' This replaces the designer's resource text for NoticeLabel on every Shown, so edits to
+        ' that resource never appear.
+        NoticeLabel.Text = agreementText
     End Sub
 
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class oijdjg
+Partial Class AgreementForm
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,22 +22,22 @@ Partial Class oijdjg
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(oijdjg))
-        Me.ghf = New System.Windows.Forms.Label()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AgreementForm))
+        Me.NoticeLabel = New System.Windows.Forms.Label()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'ghf
+        'NoticeLabel
         '
-        Me.ghf.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.ghf.Font = New System.Drawing.Font("Lucida Console", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
-        Me.ghf.Location = New System.Drawing.Point(0, 0)
-        Me.ghf.Name = "ghf"
-        Me.ghf.Size = New System.Drawing.Size(565, 383)
-        Me.ghf.TabIndex = 0
-        Me.ghf.Text = resources.GetString("ghf.Text")
-        Me.ghf.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.NoticeLabel.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.NoticeLabel.Font = New System.Drawing.Font("Lucida Console", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.NoticeLabel.Location = New System.Drawing.Point(0, 0)
+        Me.NoticeLabel.Name = "NoticeLabel"
+        Me.NoticeLabel.Size = New System.Drawing.Size(565, 383)
+        Me.NoticeLabel.TabIndex = 0
+        Me.NoticeLabel.Text = resources.GetString("NoticeLabel.Text")
+        Me.NoticeLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'Button2
         '
@@ -59,20 +59,20 @@ Partial Class oijdjg
         Me.Button1.Text = "I AGREE"
         Me.Button1.UseVisualStyleBackColor = True
         '
-        'oijdjg
+        'AgreementForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(565, 383)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.ghf)
+        Me.Controls.Add(Me.NoticeLabel)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Name = "oijdjg"
+        Me.Name = "AgreementForm"
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents ghf As System.Windows.Forms.Label
+    Friend WithEvents NoticeLabel As System.Windows.Forms.Label
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
 End Class
