@@ -21,7 +21,7 @@ Partial Public Class GARVEVEL_APP
 
     Dim window, i, j, k As Integer
     Dim Xmin, Xmax, Ymin, Ymax As Integer
-    Dim tempf, tempft, tempfp, time_stamp, acc_filter, vel_filter As Double
+    Dim tempf, tempft, tempfp, time_step, acc_filter, vel_filter As Double
     Dim zero_cross, active_flight As Integer
     Dim altmax(1), altvmax(1), altgmax(1), vasc(1), vmaxasc(1), tasc(1), vdesc(1), vmaxdesc(1), tdesc(1), gmax(1), tgmax(1), gavg(1), burnout(1) As Double
     Dim dt_signature As New DataTable

@@ -20,7 +20,7 @@ Partial Public Class GARVEVEL_APP
     ''' </summary>
     Public Sub DownloadMemory()
 
-        Dim skipline As Integer
+        Dim sample_rate As Integer
         ClearStatus()
 
         'CHECK IF LINK
@@ -92,7 +92,7 @@ Partial Public Class GARVEVEL_APP
 
         Dim progress_n As Integer
         Dim record_n As Integer
-        Dim progress_db As Double
+        Dim record_time As Double
         Dim textbox_string_array() As String
 
         textbox_string_array = TextBox_Notes.Lines
@@ -156,13 +156,13 @@ Partial Public Class GARVEVEL_APP
                 Exit For
             End If
             memorydump = memorydump & usbinbuffer & vbCrLf
-            ' The ninth settings line sets the flight time step. "'40", padding aside, gives skipline
-            ' 40. Anything else gives 20, and so does leaving the loop before j = 8.
+            ' The ninth settings line sets the flight time step. "'40", padding aside, gives
+            ' sample_rate 40. Anything else gives 20, and so does leaving the loop before j = 8.
             If j = 8 Then
                 If usbinbuffer.Trim.Replace(Chr(0), "") = "'40" Then
-                    skipline = 40
+                    sample_rate = 40
                 Else
-                    skipline = 20
+                    sample_rate = 20
                 End If
             End If
             ' progress_n runs across all three parts, so the label shows the running total.
@@ -175,7 +175,7 @@ Partial Public Class GARVEVEL_APP
 
         'FIRST DATA PART
         record_n = 0
-        progress_db = 0
+        record_time = 0
         If forced = 0 Then
             For j = 0 To 255
                 BufferOut(0) = 0
@@ -197,14 +197,14 @@ Partial Public Class GARVEVEL_APP
                 End If
                 ' F3 formats with the current culture, so the decimal separator may be a comma, which
                 ' clashes less with ";" than a dot would in some readers.
-                memorydump = memorydump & record_n.ToString & ";" & progress_db.ToString("F3") & ";" & usbinbuffer & vbCrLf
+                memorydump = memorydump & record_n.ToString & ";" & record_time.ToString("F3") & ";" & usbinbuffer & vbCrLf
                 If progress_n Mod 100 = 0 Then
                     Label_Status1.Text = download_text.Trim.Replace(Chr(0), "") & progress_n.ToString & total_text.Trim.Replace(Chr(0), "")
                     ProgressBarIncrease1()
                 End If
                 record_n = record_n + 1
                 ' Pre-flight lines are 0.25 apart, so record 4 is written as 4;1.000.
-                progress_db = progress_db + 0.25
+                record_time = record_time + 0.25
                 progress_n = progress_n + 1
             Next
         End If
@@ -218,7 +218,7 @@ Partial Public Class GARVEVEL_APP
             'FLIGHT RECORD PART
             record_n = 0
             ' Time restarts at 0 for the flight record.
-            progress_db = 0
+            record_time = 0
             For j = 0 To 16095
                 BufferOut(0) = 0
                 If memory_dl_active = 2 Then
@@ -237,18 +237,18 @@ Partial Public Class GARVEVEL_APP
                     forced = 1
                     Exit For
                 End If
-                memorydump = memorydump & record_n.ToString & ";" & progress_db.ToString("F3") & ";" & usbinbuffer & vbCrLf
+                memorydump = memorydump & record_n.ToString & ";" & record_time.ToString("F3") & ";" & usbinbuffer & vbCrLf
                 If progress_n Mod 100 = 0 Then
                     Label_Status1.Text = download_text.Trim.Replace(Chr(0), "") & progress_n.ToString & total_text.Trim.Replace(Chr(0), "")
                     ProgressBarIncrease1()
                 End If
                 record_n = record_n + 1
-                ' skipline 40 gives 0.025 per line and anything else 0.05. Record 200 is therefore
-                ' stamped 5.000 or 10.000.
-                If skipline = 40 Then
-                    progress_db = progress_db + 0.025
+                ' sample_rate 40 gives 0.025 per line and anything else 0.05. Record 200 is
+                ' therefore stamped 5.000 or 10.000.
+                If sample_rate = 40 Then
+                    record_time = record_time + 0.025
                 Else
-                    progress_db = progress_db + 0.05
+                    record_time = record_time + 0.05
                 End If
                 progress_n = progress_n + 1
             Next

@@ -336,7 +336,7 @@ Partial Public Class GARVEVEL_APP
             ' before row i only, so evenly spaced samples are assumed. Example: 100 m rising to
             ' 180 m gives 80 / 16 = 5 m per step, and with 0.05 s steps that is 100 m/s.
             For i = 1 To dt_flight.Rows.Count - 1
-                time_stamp = Double.Parse(dt_flight.Rows(i).Item(1)) - Double.Parse(dt_flight.Rows(i - 1).Item(1))
+                time_step = Double.Parse(dt_flight.Rows(i).Item(1)) - Double.Parse(dt_flight.Rows(i - 1).Item(1))
                 ' This overwrites the user's smoothing factor for the rest of this run. The next
                 ' click reads it again from the text box.
                 window = 16
@@ -369,7 +369,7 @@ Partial Public Class GARVEVEL_APP
                 End If
                 ' Math.Abs makes column 11 a speed magnitude, so ascent and descent both come out
                 ' positive.
-                dt_flight.Rows(i).Item(11) = Math.Abs(tempf / time_stamp)
+                dt_flight.Rows(i).Item(11) = Math.Abs(tempf / time_step)
                 ProgressBarIncrease()
             Next
             dt_flight.Rows(0).Item(11) = 0
@@ -380,7 +380,7 @@ Partial Public Class GARVEVEL_APP
             'ACCELERATION*******************************************************************
             dt_flight.Rows(0).Item(12) = 0
             For i = 1 To dt_flight.Rows.Count - 1
-                time_stamp = Double.Parse(dt_flight.Rows(i).Item(1)) - Double.Parse(dt_flight.Rows(i - 1).Item(1))
+                time_step = Double.Parse(dt_flight.Rows(i).Item(1)) - Double.Parse(dt_flight.Rows(i - 1).Item(1))
                 window = 16
                 If dt_flight.Rows.Count <= window Then
                     tempf = 0
@@ -413,7 +413,7 @@ Partial Public Class GARVEVEL_APP
                 ' with standard gravity, 9.80665. Because speed is a magnitude, speeding up on
                 ' descent also reads positive. Example: speed going from 20 to 36 m/s over 16
                 ' steps of 0.05 s is 1 m/s per step, 20 m/s², about 2.04 g.
-                dt_flight.Rows(i).Item(12) = tempf / time_stamp / 9.80665
+                dt_flight.Rows(i).Item(12) = tempf / time_step / 9.80665
                 ProgressBarIncrease()
             Next
             dt_flight.Rows(0).Item(12) = 0
