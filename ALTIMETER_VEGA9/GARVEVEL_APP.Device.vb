@@ -311,7 +311,7 @@ Partial Public Class GARVEVEL_APP
 
             ' Cancel only clears the status. Nothing is sent to the device unless the user presses
             ' OK.
-            response = MsgBox("FORMAT MEMORY - ARE YOU SURE", CType(MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, MsgBoxStyle), "ATTENTION")
+            response = MsgBox("FORMAT MEMORY - ARE YOU SURE", MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, "ATTENTION")
             If response = MsgBoxResult.Cancel Then
                 Label_Status1.Text = ""
                 RadioButton_Main.Checked = True

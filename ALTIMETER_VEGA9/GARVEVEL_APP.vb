@@ -31,8 +31,7 @@ Partial Public Class GARVEVEL_APP
             Try
                 ' NumberStyles.Any accepts signs, group separators and a zero fractional part in
                 ' the current culture. Any other text lands in the Catch.
-                i = Integer.Parse(TextBox_Ymin.Text, NumberStyles.Any)
-                Ymin = i
+                Ymin = Integer.Parse(TextBox_Ymin.Text, NumberStyles.Any)
             Catch ex As Exception
                 Dim toolTip = New ToolTip()
                 toolTip.IsBalloon = True
@@ -76,8 +75,7 @@ Partial Public Class GARVEVEL_APP
             "'*****************************************************************************" & vbCrLf
         If TextBox_Ymax.Text <> "" Then
             Try
-                i = Integer.Parse(TextBox_Ymax.Text, NumberStyles.Any)
-                Ymax = i
+                Ymax = Integer.Parse(TextBox_Ymax.Text, NumberStyles.Any)
             Catch ex As Exception
                 Dim toolTip = New ToolTip()
                 toolTip.IsBalloon = True
@@ -342,28 +340,22 @@ Partial Public Class GARVEVEL_APP
                 window = 16
                 If dt_flight.Rows.Count <= window Then
                     tempf = 0
-                    tempft = 0
                     For k = i To dt_flight.Rows.Count - 1
-                        tempft = dt_flight.Rows(k).Item(8) - dt_flight.Rows(k - 1).Item(8)
-                        tempf = tempf + tempft
+                        tempf = tempf + (dt_flight.Rows(k).Item(8) - dt_flight.Rows(k - 1).Item(8))
                     Next
                     tempf = tempf / (dt_flight.Rows.Count - i)
                 End If
                 If dt_flight.Rows.Count > window And i + window <= dt_flight.Rows.Count - 1 Then
                     tempf = 0
-                    tempft = 0
                     For k = i To i + (window - 1)
-                        tempft = dt_flight.Rows(k).Item(8) - dt_flight.Rows(k - 1).Item(8)
-                        tempf = tempf + tempft
+                        tempf = tempf + (dt_flight.Rows(k).Item(8) - dt_flight.Rows(k - 1).Item(8))
                     Next
                     tempf = tempf / window
                 End If
                 If dt_flight.Rows.Count > window And i + window > dt_flight.Rows.Count - 1 Then
                     tempf = 0
-                    tempft = 0
                     For k = i To dt_flight.Rows.Count - 1
-                        tempft = dt_flight.Rows(k).Item(8) - dt_flight.Rows(k - 1).Item(8)
-                        tempf = tempf + tempft
+                        tempf = tempf + (dt_flight.Rows(k).Item(8) - dt_flight.Rows(k - 1).Item(8))
                     Next
                     tempf = tempf / (dt_flight.Rows.Count - i)
                 End If
@@ -384,28 +376,22 @@ Partial Public Class GARVEVEL_APP
                 window = 16
                 If dt_flight.Rows.Count <= window Then
                     tempf = 0
-                    tempft = 0
                     For k = i To dt_flight.Rows.Count - 1
-                        tempft = dt_flight.Rows(k).Item(11) - dt_flight.Rows(k - 1).Item(11)
-                        tempf = tempf + tempft
+                        tempf = tempf + (dt_flight.Rows(k).Item(11) - dt_flight.Rows(k - 1).Item(11))
                     Next
                     tempf = tempf / (dt_flight.Rows.Count - i)
                 End If
                 If dt_flight.Rows.Count > window And i + window <= dt_flight.Rows.Count - 1 Then
                     tempf = 0
-                    tempft = 0
                     For k = i To i + (window - 1)
-                        tempft = dt_flight.Rows(k).Item(11) - dt_flight.Rows(k - 1).Item(11)
-                        tempf = tempf + tempft
+                        tempf = tempf + (dt_flight.Rows(k).Item(11) - dt_flight.Rows(k - 1).Item(11))
                     Next
                     tempf = tempf / window
                 End If
                 If dt_flight.Rows.Count > window And i + window > dt_flight.Rows.Count - 1 Then
                     tempf = 0
-                    tempft = 0
                     For k = i To dt_flight.Rows.Count - 1
-                        tempft = dt_flight.Rows(k).Item(11) - dt_flight.Rows(k - 1).Item(11)
-                        tempf = tempf + tempft
+                        tempf = tempf + (dt_flight.Rows(k).Item(11) - dt_flight.Rows(k - 1).Item(11))
                     Next
                     tempf = tempf / (dt_flight.Rows.Count - i)
                 End If
